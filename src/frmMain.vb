@@ -1,0 +1,65 @@
+Option Strict On
+Option Explicit On 
+Imports System.Xml
+
+Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region " Codice generato da Progettazione Windows Form "
+
+    Public Sub New()
+        MyBase.New()
+
+        'Chiamata richiesta da Progettazione Windows Forms.
+        InitializeComponent()
+
+        'Aggiungere il codice di inizializzazione dopo la chiamata a InitializeComponent
+
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Holds the last product fetched. The update edits this document in place and sends it back,
+    ''' so a product must be fetched first.
+    ''' </summary>
+    Private _productInfo As New XmlDocument
+
+
+    Private Sub btnGetSituation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetSituation.Click
+        GetProductSituation()
+    End Sub
+
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
+        Dim ws As New localhost.WSProduct
+        Dim productInfoNode As XmlNode = _productInfo.SelectSingleNode("ROOT/Products")
+
+        Dim unitsOnOrder As Int32 = Convert.ToInt32(productInfoNode.Attributes("UnitsOnOrder").Value)
+        ' Added units go on top of the stored count. For example, 10 on order plus 5 added writes
+        ' 15 into the document.
+        unitsOnOrder += Convert.ToInt32(nudAddedUnits.Text)
+        productInfoNode.Attributes("UnitsOnOrder").Value = unitsOnOrder.ToString
+
+        ' Refetch only when the service returns True, so the form shows the service's figures and
+        ' the added units go back to 0.
+        If ws.UpdateProduct(_productInfo.SelectSingleNode("/")) = True Then
+            GetProductSituation()
+        End If
+    End Sub
+
+    Private Sub RefreshFields(ByVal _Product As XmlNode)
+        txtName.Text = _Product.Attributes("ProductName").Value
+        txtQuantityPerUnit.Text = _Product.Attributes("QuantityPerUnit").Value
+        txtUnitPrice.Text = _Product.Attributes("UnitPrice").Value
+        txtUnitsInStock.Text = _Product.Attributes("UnitsInStock").Value
+        txtUnitsOnOrder.Text = _Product.Attributes("UnitsOnOrder").Value
+        nudAddedUnits.Text = "0"
+    End Sub
+
+    Private Sub GetProductSituation()
+        Dim ws As New localhost.WSProduct
+        _productInfo.LoadXml(ws.GetProductSituation(Convert.ToInt32(txtCode.Text)).OuterXml)
+        Dim productInfoNode As XmlNode = _productInfo.SelectSingleNode("ROOT/Products")
+        RefreshFields(productInfoNode)
+    End Sub
+End Class
