@@ -48,8 +48,7 @@ Module NorthWeb
     ' A ROOT element without namespace, holding the product's Products element, or empty when no product has that id.
     Private Function GetProductSituation(ByVal productID As String) As String
         Dim product As XmlElement = FindProduct(productID)
-        If product Is Nothing Then Return "<ROOT xmlns="""" />"
-        Return "<ROOT xmlns="""">" & product.OuterXml & "</ROOT>"
+        Return "<ROOT xmlns="""">" & If(product Is Nothing, "", product.OuterXml) & "</ROOT>"
     End Function
 
     ' Stores the sent units on order, the one figure the form changes.
