@@ -20,7 +20,7 @@ Public Class frmMain
 #End Region
 
     ''' <summary>
-    ''' Holds the last product fetched. The update edits this document in place and sends it back,
+    ''' Holds the last product fetched. The update edits a copy of this document and sends it back,
     ''' so a product must be fetched first.
     ''' </summary>
     Private _productInfo As New XmlDocument
@@ -32,7 +32,9 @@ Public Class frmMain
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
         Dim ws As New localhost.WSProduct
-        Dim productInfoNode As XmlNode = _productInfo.SelectSingleNode("ROOT/Products")
+        Dim productInfo As XmlNode = _productInfo.CloneNode(True)
+        Dim productInfoNode As XmlNode = productInfo.SelectSingleNode("ROOT/Products")
+        If productInfoNode Is Nothing Then Exit Sub
 
         Dim unitsOnOrder As Int32 = Convert.ToInt32(productInfoNode.Attributes("UnitsOnOrder").Value)
         ' Added units go on top of the stored count. For example, 10 on order plus 5 added writes
@@ -42,7 +44,7 @@ Public Class frmMain
 
         ' Refetch only when the service returns True, so the form shows the service's figures and
         ' the added units go back to 0.
-        If ws.UpdateProduct(_productInfo.SelectSingleNode("/")) = True Then
+        If ws.UpdateProduct(productInfo.SelectSingleNode("/")) = True Then
             GetProductSituation()
         End If
     End Sub
@@ -58,8 +60,11 @@ Public Class frmMain
 
     Private Sub GetProductSituation()
         Dim ws As New localhost.WSProduct
-        _productInfo.LoadXml(ws.GetProductSituation(Convert.ToInt32(txtCode.Text)).OuterXml)
+        Dim productID As Int32
+        If Not Int32.TryParse(txtCode.Text, productID) Then Exit Sub
+        _productInfo.LoadXml(ws.GetProductSituation(productID).OuterXml)
         Dim productInfoNode As XmlNode = _productInfo.SelectSingleNode("ROOT/Products")
+        If productInfoNode Is Nothing Then Exit Sub
         RefreshFields(productInfoNode)
     End Sub
 End Class

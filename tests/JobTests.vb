@@ -10,6 +10,15 @@ Imports Xunit
 ' started by the README's test command.
 Public Class JobTests
 
+    ' Sends the calls to a closed port while Refuse is set.
+    Private Class Refusing
+        Implements IWebRequestCreate
+        Public Shared Refuse As Boolean
+        Public Function Create(ByVal uri As Uri) As WebRequest Implements IWebRequestCreate.Create
+            Return WebRequest.CreateDefault(If(Refuse, New Uri("http://localhost:1/"), uri))
+        End Function
+    End Class
+
     Private Shared Sub LookUp(ByVal form As frmMain, ByVal code As String)
         form.Controls("txtCode").Text = code
         CType(form.Controls("btnGetSituation"), Button).PerformClick()
@@ -41,6 +50,10 @@ Public Class JobTests
             Assert.Equal("75", form.Controls("txtUnitsInStock").Text)
             Assert.Equal("0", form.Controls("txtUnitsOnOrder").Text)
             Assert.Equal("0", form.Controls("nudAddedUnits").Text)
+            ' Codes of no product are passed over.
+            LookUp(form, "")
+            LookUp(form, "x")
+            LookUp(form, "99")
         End Using
     End Sub
 
@@ -48,10 +61,17 @@ Public Class JobTests
     Public Sub OrderAddsUnitsAtTheService()
         Using form As New frmMain
             form.Show()
+            Dim update As Button = CType(form.Controls("btnUpdate"), Button)
+            update.PerformClick() ' Nothing fetched yet: nothing to send.
             LookUp(form, "2")
             Dim onOrder As Integer = CInt(form.Controls("txtUnitsOnOrder").Text) + 5
             form.Controls("nudAddedUnits").Text = "5"
-            CType(form.Controls("btnUpdate"), Button).PerformClick()
+            ' A call that fails adds nothing to the next one.
+            WebRequest.RegisterPrefix("http://localhost/NorthWeb/", New Refusing)
+            Refusing.Refuse = True
+            Assert.Throws(Of WebException)(Sub() update.PerformClick())
+            Refusing.Refuse = False
+            update.PerformClick()
             Assert.Equal(onOrder.ToString, form.Controls("txtUnitsOnOrder").Text)
             Assert.Equal("0", form.Controls("nudAddedUnits").Text)
             LookUp(form, "2")
