@@ -49,12 +49,12 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub RefreshFields(ByVal _Product As XmlNode)
-        txtName.Text = _Product.Attributes("ProductName").Value
-        txtQuantityPerUnit.Text = _Product.Attributes("QuantityPerUnit").Value
-        txtUnitPrice.Text = _Product.Attributes("UnitPrice").Value
-        txtUnitsInStock.Text = _Product.Attributes("UnitsInStock").Value
-        txtUnitsOnOrder.Text = _Product.Attributes("UnitsOnOrder").Value
+    Private Sub RefreshFields(ByVal product As XmlNode)
+        txtName.Text = product.Attributes("ProductName").Value
+        txtQuantityPerUnit.Text = product.Attributes("QuantityPerUnit").Value
+        txtUnitPrice.Text = product.Attributes("UnitPrice").Value
+        txtUnitsInStock.Text = product.Attributes("UnitsInStock").Value
+        txtUnitsOnOrder.Text = product.Attributes("UnitsOnOrder").Value
         nudAddedUnits.Text = "0"
     End Sub
 
